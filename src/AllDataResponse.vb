@@ -1,0 +1,3 @@
+Public Class AllDataResponse
+    Public Property AllReportsData As Object
+End Class
